@@ -23,6 +23,7 @@ Public Class GMapViewer
         ' Double.ToString follows the current culture, so a comma decimal separator is turned into
         ' a dot; 45,5 becomes 45.5.
         Url = "http://maps.google.com/maps/api/staticmap?center=" + Replace(Latitude.ToString(), ",", ".") + "," + Replace(Longitude.ToString(), ",", ".") + "&zoom=" + Zoom.ToString + "&size=" + CWidth.ToString() + "x" + CLength.ToString + "&maptype=hybrid&format=jpg&style=feature:all|element:all&sensor=false"
+        Me.Url = Url
         WebBrowser1.Navigate(New System.Uri(Url))
     End Sub
 
@@ -59,7 +60,7 @@ Public Class GMapViewer
 
     Private Sub TrackBar1_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar1.ValueChanged
         Dim Url As String = Me.Url
-        ' Only DrawMap_Markers stores Me.Url, so the slider does nothing until it has run.
+        ' DrawMap and DrawMap_Markers store Me.Url, so the slider does nothing until a map has been drawn.
         If Url = "" Then Exit Sub
         ' The old zoom is found as text, so Zoom must still hold the previous value here and
         ' changes only after the replace.
