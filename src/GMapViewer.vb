@@ -43,7 +43,7 @@ Public Class GMapViewer
             lng = markers(2, i)
             lat = markers(3, i)
             size = markers(4, i)
-            str = str + "&markers=color:" + color + "|size:" + size + "|label:" + name + "|" + lat.ToString() + "," + lng.ToString()
+            str = str + "&markers=color:" + color + "|size:" + size + "|label:" + name + "|" + lat + "," + lng
         Next
 
         Url = "http://maps.google.com/maps/api/staticmap?center=" + Replace(Latitude.ToString(), ",", ".") + "," + _
