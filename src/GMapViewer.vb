@@ -17,19 +17,15 @@ Public Class GMapViewer
     End Sub
 
     Sub DrawMap()
-        Dim Url As String
         CWidth = WebBrowser1.Width
         CLength = WebBrowser1.Height
         ' Double.ToString follows the current culture, so a comma decimal separator is turned into
         ' a dot; 45,5 becomes 45.5.
         Url = "http://maps.google.com/maps/api/staticmap?center=" + Replace(Latitude.ToString(), ",", ".") + "," + Replace(Longitude.ToString(), ",", ".") + "&zoom=" + Zoom.ToString + "&size=" + CWidth.ToString() + "x" + CLength.ToString + "&maptype=hybrid&format=jpg&style=feature:all|element:all&sensor=false"
-        Me.Url = Url
         WebBrowser1.Navigate(New System.Uri(Url))
     End Sub
 
     Sub DrawMap_Markers(ByVal markers(,) As String)
-        Dim Url As String
-
         CWidth = WebBrowser1.Width
         CLength = WebBrowser1.Height - 70
 
@@ -53,20 +49,16 @@ Public Class GMapViewer
 
         Url = Url + str
 
-        Me.Url = Url
-
         WebBrowser1.Navigate(New System.Uri(Url))
     End Sub
 
     Private Sub TrackBar1_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar1.ValueChanged
-        Dim Url As String = Me.Url
-        ' DrawMap and DrawMap_Markers store Me.Url, so the slider does nothing until a map has been drawn.
+        ' DrawMap and DrawMap_Markers store Url, so the slider does nothing until a map has been drawn.
         If Url = "" Then Exit Sub
         ' The old zoom is found as text, so Zoom must still hold the previous value here and
         ' changes only after the replace.
         Url = Replace(Url, "zoom=" + Zoom.ToString(), "zoom=" + TrackBar1.Value.ToString())
         Zoom = TrackBar1.Value
-        Me.Url = Url
         WebBrowser1.Navigate(New System.Uri(Url))
     End Sub
 
