@@ -29,7 +29,7 @@ Public Class GMapViewer
         CWidth = WebBrowser1.Width
         CLength = WebBrowser1.Height - 70
 
-        Dim str As String = ""
+        Dim markersQuery As String = ""
         Dim name, color, lat, lng, size As String
 
         ' One column per marker; rows are label, colour, longitude, latitude, size.
@@ -39,7 +39,7 @@ Public Class GMapViewer
             lng = markers(2, i)
             lat = markers(3, i)
             size = markers(4, i)
-            str = str + "&markers=color:" + color + "|size:" + size + "|label:" + name + "|" + lat + "," + lng
+            markersQuery = markersQuery + "&markers=color:" + color + "|size:" + size + "|label:" + name + "|" + lat + "," + lng
         Next
 
         Url = "http://maps.google.com/maps/api/staticmap?center=" + Replace(Latitude.ToString(), ",", ".") + "," + _
@@ -47,7 +47,7 @@ Public Class GMapViewer
         "&zoom=" + Zoom.ToString() + _
         "&size=" + CWidth.ToString() + "x" + CLength.ToString() + "&maptype=hybrid&format=jpg&style=feature:all|element:all&sensor=true"
 
-        Url = Url + str
+        Url = Url + markersQuery
 
         WebBrowser1.Navigate(New System.Uri(Url))
     End Sub
